@@ -1,0 +1,44 @@
+Public Class LoadingMsgBox
+    Inherits DALNONIXWin.SkinMain
+
+    Private Sub LoadingMsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Centres on Owner: an owner at (100,100) sized 800x600 and a 250x70 box give (375,365).
+        Me.Location = New Point(CInt(Owner.Location.X + ((Owner.Width - Me.Width) / 2)), CInt(Owner.Location.Y + ((Owner.Height - Me.Height) / 2)))
+        AddHandler Owner.LocationChanged, AddressOf FLocationChanged
+        AddHandler Owner.Resize, AddressOf FLocationChanged
+        LoadingCircle1.Active = True
+    End Sub
+
+    Private Sub FLocationChanged(sender As Object, e As EventArgs)
+        Try
+            Me.Location = New Point(CInt(Owner.Location.X + ((Owner.Width - Me.Width) / 2)), CInt(Owner.Location.Y + ((Owner.Height - Me.Height) / 2)))
+        Catch ex As Exception
+        End Try
+    End Sub
+
+
+    Private Sub BSmsgbox_GotFocus(sender As Object, e As EventArgs) Handles Me.GotFocus
+
+
+    End Sub
+
+    Public Sub SetImgAndTxt(mimg As Image, mstr As String)
+        Label1.Text = mstr
+
+        If (mimg Is Nothing) Then
+
+        Else
+
+        End If
+
+    End Sub
+
+
+    Public Sub Clear()
+        LoadingCircle1.Active = False
+        ' Handlers added in Load are removed here so the owner no longer moves this closed box.
+        RemoveHandler Owner.LocationChanged, AddressOf FLocationChanged
+        RemoveHandler Owner.Resize, AddressOf FLocationChanged
+        Me.Close()
+    End Sub
+End Class
