@@ -28,6 +28,15 @@ Public Class DBoxERR
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' The icon painted left of the heading; DBoxOK paints its own.
+    ''' </summary>
+    Protected Overridable ReadOnly Property BSIcon As Bitmap
+        Get
+            Return My.Resources.Resources.DialogBoxErr
+        End Get
+    End Property
+
     Private Sub 错误通知信息_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim MainColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(100), CInt(100), CInt(100)))
         Dim MainTipColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(100), CInt(100), CInt(100)))
@@ -51,7 +60,7 @@ Public Class DBoxERR
             ' 文字的渲染质量
             .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
-            .DrawImage(My.Resources.Resources.DialogBoxErr, New Rectangle(MainPointf.X, MainPointf.Y, 25, 25))
+            .DrawImage(BSIcon, New Rectangle(MainPointf.X, MainPointf.Y, 25, 25))
 
             ' The heading starts at (50,27), 5px right of the 25px icon.
             MainPointf.Offset(30, 7)
