@@ -172,7 +172,7 @@ Public Class 显示图片
     End Sub
 
     Private Sub PrintDocument1_PrintPage_1(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        e.Graphics.DrawImage(myimg, myimg.Width, myimg.Height)
+        e.Graphics.DrawImage(myimg, 0, 0)
 
     End Sub
 End Class

@@ -29,6 +29,25 @@ Namespace DALNONIXWin
         <Category("DALNONIX"), Description("拖动边缘改变窗体大小"), DefaultValue(False)> _
         Public Property BSSkinSize As Boolean
 
+        Private requestedState As FormWindowState = FormWindowState.Normal
+
+        ''' <summary>
+        ''' Mono reads Minimized and Normal back from the window manager but never Maximized, so a
+        ''' maximised form that the window manager has not minimised reports the state last asked for.
+        ''' </summary>
+        Public Shadows Property WindowState As FormWindowState
+            Get
+                If MyBase.WindowState = FormWindowState.Normal And requestedState = FormWindowState.Maximized Then
+                    Return FormWindowState.Maximized
+                End If
+                Return MyBase.WindowState
+            End Get
+            Set(ByVal value As FormWindowState)
+                requestedState = value
+                MyBase.WindowState = value
+            End Set
+        End Property
+
         Private Function EdgesAt(ByVal p As Point) As AnchorStyles
             Dim edges As AnchorStyles = AnchorStyles.None
             If p.X < Grip Then edges = edges Or AnchorStyles.Left

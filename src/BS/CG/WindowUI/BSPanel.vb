@@ -396,9 +396,6 @@ Public Class BSPanel
 
   Protected Overrides Sub OnPaint(e As PaintEventArgs)
 
-    ' Paint handlers run here, before the background fill below, so the fill paints over anything
-    ' they draw.
-    MyBase.OnPaint(e)
     '获取边框宽度
     Dim _bw As Integer = If(Me.BorderWidth > 0, Me.BorderWidth, 0)
 		Dim g As Graphics = e.Graphics
@@ -512,6 +509,8 @@ Public Class BSPanel
       e.Graphics.DrawLine(pen1, p1, p2)
     End If
 
+    ' Paint handlers run last, after the panel has drawn itself, so what they draw stays on top.
+    MyBase.OnPaint(e)
 
   End Sub
 
