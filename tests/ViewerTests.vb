@@ -54,6 +54,7 @@ Public Class ViewerTests
     <Fact>
     Sub ZoomButtonsAndWheelStepByATenthAndFitReturnsTo100()
         Using v As 显示图片 = Open()
+            Assert.InRange(v.BsImgAutoButton11.Left, 0, v.Panel1.Width - v.BsImgAutoButton11.Width)
             Click(v.BsImgAutoButton5)
             AssertColor(Color.Red, AtCentre(v, -32, 0))
             Assert.EndsWith("缩放：110%", v.Label1.Text)

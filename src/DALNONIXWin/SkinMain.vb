@@ -107,6 +107,31 @@ Namespace DALNONIXWin
         End Sub
 
         ''' <summary>
+        ''' .NET scales a TableLayoutPanel's fixed columns and rows with the form; Mono scales only
+        ''' the controls, so under Mono this scales those styles by the same factor.
+        ''' </summary>
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            If Type.GetType("Mono.Runtime") Is Nothing Then Return
+            Dim pending As New Stack(Of Control)(Controls.Cast(Of Control)())
+            While pending.Count > 0
+                Dim c As Control = pending.Pop()
+                Dim table As TableLayoutPanel = TryCast(c, TableLayoutPanel)
+                If table IsNot Nothing Then
+                    For Each column As ColumnStyle In table.ColumnStyles
+                        If column.SizeType = SizeType.Absolute Then column.Width *= factor.Width
+                    Next
+                    For Each row As RowStyle In table.RowStyles
+                        If row.SizeType = SizeType.Absolute Then row.Height *= factor.Height
+                    Next
+                End If
+                For Each child As Control In c.Controls
+                    pending.Push(child)
+                Next
+            End While
+        End Sub
+
+        ''' <summary>
         ''' Keeps a length within the minimum and, where one is set (not 0), the maximum.
         ''' </summary>
         Private Shared Function Fit(ByVal length As Integer, ByVal min As Integer, ByVal max As Integer) As Integer
