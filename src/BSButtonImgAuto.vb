@@ -106,6 +106,14 @@ Public Class BSButtonImgAuto
         BSIsJiaoDian = False
     End Sub
 
+    ''' <summary>
+    ''' As on a Button, the second of two quick clicks is a Click too.
+    ''' </summary>
+    Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
+        OnClick(e)
+        MyBase.OnDoubleClick(e)
+    End Sub
+
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         If _BSIcoImageLeft IsNot Nothing Then
             Dim r As New Rectangle((Width - BSIcoSizeLeft.Width) \ 2 + BSOffset.X, (Height - BSIcoSizeLeft.Height) \ 2 + BSOffset.Y, BSIcoSizeLeft.Width, BSIcoSizeLeft.Height)

@@ -29,22 +29,36 @@ Namespace DALNONIXWin
         <Category("DALNONIX"), Description("拖动边缘改变窗体大小"), DefaultValue(False)> _
         Public Property BSSkinSize As Boolean
 
-        Private requestedState As FormWindowState = FormWindowState.Normal
+        Private ReadOnly onMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
         ''' <summary>
-        ''' Mono reads Minimized and Normal back from the window manager but never Maximized, so a
-        ''' maximised form that the window manager has not minimised reports the state last asked for.
+        ''' The bounds to restore while the form is maximised under Mono; empty otherwise.
+        ''' </summary>
+        Private normalBounds As Rectangle = Rectangle.Empty
+
+        ''' <summary>
+        ''' Mono on 64-bit X11 never reads Maximized back from the window manager, so it cannot
+        ''' restore a form that it maximised. Under Mono the form is therefore maximised to the
+        ''' working area by its bounds, and restored to the bounds it had.
         ''' </summary>
         Public Shadows Property WindowState As FormWindowState
             Get
-                If MyBase.WindowState = FormWindowState.Normal And requestedState = FormWindowState.Maximized Then
-                    Return FormWindowState.Maximized
-                End If
-                Return MyBase.WindowState
+                If normalBounds.IsEmpty Or MyBase.WindowState = FormWindowState.Minimized Then Return MyBase.WindowState
+                Return FormWindowState.Maximized
             End Get
             Set(ByVal value As FormWindowState)
-                requestedState = value
-                MyBase.WindowState = value
+                If onMono And value <> FormWindowState.Minimized Then
+                    If MyBase.WindowState = FormWindowState.Minimized Then MyBase.WindowState = FormWindowState.Normal
+                    If value = FormWindowState.Maximized And normalBounds.IsEmpty Then
+                        normalBounds = Bounds
+                        Bounds = Screen.FromControl(Me).WorkingArea
+                    ElseIf value = FormWindowState.Normal And Not normalBounds.IsEmpty Then
+                        Bounds = normalBounds
+                        normalBounds = Rectangle.Empty
+                    End If
+                Else
+                    MyBase.WindowState = value
+                End If
             End Set
         End Property
 
