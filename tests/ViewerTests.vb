@@ -36,6 +36,14 @@ Public Class ViewerTests
         Assert.Equal(expected.ToArgb(), actual.ToArgb())
     End Sub
 
+    ''' <summary>
+    ''' The label follows the zoom when the picture panel paints.
+    ''' </summary>
+    Private Sub AssertZoom(v As 显示图片, percent As String)
+        AtCentre(v, 0, 0)
+        Assert.EndsWith("缩放：" & percent, v.Label1.Text)
+    End Sub
+
     <Fact>
     Sub OpensCentredBorderlessWithItsLabelAndThePictureInTheMiddle()
         Using v As 显示图片 = Open()
@@ -57,22 +65,19 @@ Public Class ViewerTests
             Assert.InRange(v.BsImgAutoButton11.Left, 0, v.Panel1.Width - v.BsImgAutoButton11.Width)
             Click(v.BsImgAutoButton5)
             AssertColor(Color.Red, AtCentre(v, -32, 0))
-            Assert.EndsWith("缩放：110%", v.Label1.Text)
+            AssertZoom(v, "110%")
             Raise(v.BsImgAutoButton5, "OnDoubleClick", EventArgs.Empty)
-            AtCentre(v, 0, 0)
-            Assert.EndsWith("缩放：120%", v.Label1.Text)
+            AssertZoom(v, "120%")
             Click(v.BsImgAutoButton11)
             AssertColor(Background, AtCentre(v, -32, 0))
-            Assert.EndsWith("缩放：100%", v.Label1.Text)
+            AssertZoom(v, "100%")
             Click(v.BsImgAutoButton6)
             AssertColor(Background, AtCentre(v, -28, 0))
-            Assert.EndsWith("缩放：90%", v.Label1.Text)
+            AssertZoom(v, "90%")
             Raise(v, "OnMouseWheel", Mouse(0, 0, 120))
-            AtCentre(v, 0, 0)
-            Assert.EndsWith("缩放：100%", v.Label1.Text)
+            AssertZoom(v, "100%")
             Raise(v, "OnMouseWheel", Mouse(0, 0, 0))
-            AtCentre(v, 0, 0)
-            Assert.EndsWith("缩放：90%", v.Label1.Text)
+            AssertZoom(v, "90%")
         End Using
     End Sub
 
@@ -83,15 +88,13 @@ Public Class ViewerTests
                 Click(v.BsImgAutoButton5)
             Next
             Raise(v, "OnMouseWheel", Mouse(0, 0, 120))
-            AtCentre(v, 0, 0)
-            Assert.EndsWith("缩放：3000%", v.Label1.Text)
+            AssertZoom(v, "3000%")
             Click(v.BsImgAutoButton11)
             For i As Integer = 1 To 12
                 Click(v.BsImgAutoButton6)
             Next
             Raise(v, "OnMouseWheel", Mouse(0, 0, -120))
-            AtCentre(v, 0, 0)
-            Assert.EndsWith("缩放：10%", v.Label1.Text)
+            AssertZoom(v, "10%")
         End Using
     End Sub
 
