@@ -126,7 +126,7 @@ Namespace DALNONIXWin
         ''' </summary>
         Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
             MyBase.ScaleControl(factor, specified)
-            If Type.GetType("Mono.Runtime") Is Nothing Then Return
+            If Not onMono Then Return
             Dim pending As New Stack(Of Control)(Controls.Cast(Of Control)())
             While pending.Count > 0
                 Dim c As Control = pending.Pop()
