@@ -504,12 +504,14 @@ Public Class BSButtonIcoAndTxtAndIco
             Dim backgroundBrush As New LinearGradientBrush(backgroundRect, Me.BSDownColor, Me.BSDownColor, LinearGradientMode.Horizontal)
 
             e.Graphics.FillRectangle(backgroundBrush, backgroundRect)
+            backgroundBrush.Dispose()
 
         Else
             Dim backgroundRect As New Rectangle(0, 0, Me.Width, Me.Height)
             Dim backgroundBrush As New LinearGradientBrush(backgroundRect, Me.BSBackColor, Me.BSBackColor, LinearGradientMode.Horizontal)
 
             e.Graphics.FillRectangle(backgroundBrush, backgroundRect)
+            backgroundBrush.Dispose()
         End If
 
 
@@ -579,6 +581,8 @@ Public Class BSButtonIcoAndTxtAndIco
 
 
         e.Graphics.DrawString(BSText, BSTextFont, aBrush, pText, aFormat)
+        aBrush.Dispose()
+        aFormat.Dispose()
 
 
         If BSShowSegmentingLineLeft = True Then
@@ -594,6 +598,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
                 Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
                 e.Graphics.DrawLine(myPen2, pp5, pp6)
+                myPen2.Dispose()
 
             End If
 
@@ -612,6 +617,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
                 Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
                 e.Graphics.DrawLine(myPen2, pp5, pp6)
+                myPen2.Dispose()
 
             End If
 
@@ -626,6 +632,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
             Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
             e.Graphics.DrawLine(myPen2, pp5, pp6)
+            myPen2.Dispose()
         End If
 
         If BSFrameButton Then
@@ -635,6 +642,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
             Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
             e.Graphics.DrawLine(myPen2, pp5, pp6)
+            myPen2.Dispose()
         End If
 
         If BSFrameLeft Then
@@ -645,6 +653,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
             Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
             e.Graphics.DrawLine(myPen2, pp5, pp6)
+            myPen2.Dispose()
 
         End If
 
@@ -656,6 +665,7 @@ Public Class BSButtonIcoAndTxtAndIco
 
             Dim myPen2 As Pen = New Pen(Me.BSSegmentingLineColor, 1)
             e.Graphics.DrawLine(myPen2, pp5, pp6)
+            myPen2.Dispose()
 
 
         End If

@@ -258,6 +258,12 @@ Public Class BSRoundButton
         MyBase.OnControlAdded(e)
     End Sub
 
+    Protected Overrides Sub OnControlRemoved(ByVal e As System.Windows.Forms.ControlEventArgs)
+        ' A child taken out of the control no longer forwards its leave here.
+        RemoveHandler e.Control.MouseLeave, AddressOf SubControlLeave
+        MyBase.OnControlRemoved(e)
+    End Sub
+
     Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
         ' Leave is raised only when the cursor is outside the whole control on screen. Moving onto
         ' a child control therefore does not end the hover animation.
@@ -339,6 +345,8 @@ Public Class BSRoundButton
         ' The inner circle uses the fixed inset OffSideWidth, so its size does not pulse. At
         ' height 180 it is 116 wide at x 32.
         g.FillEllipse(pgb, (Me.Width - (Me.Height - OffSideWidth * 2)) / 2, SideWidth, Me.Height - OffSideWidth * 2, Me.Height - OffSideWidth * 2) '渐变
+        pgb.Dispose()
+        path.Dispose()
 
         If Me.BSImage Is Nothing Then
 
@@ -379,16 +387,18 @@ Public Class BSRoundButton
         Dim frc As New SolidBrush(Me.BSFontColor) '字体颜色
         ' The text is laid out over the whole client area, not just the circle.
         g.DrawString(Me.BSTxt, Me.BSFont, frc, r, sf)
+        frc.Dispose()
+        sf.Dispose()
     End Sub
 
 
 
     ''' <summary>
     ''' Restarts Timer1 with the flag False so the ring shrinks back. A running Timer2 switches to
-    ''' fading the spots.
+    ''' fading the spots; the count is reset only on that switch, so faded spots stay counted.
     ''' </summary>
     Private Sub BSRoundButton_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
-        jishu = 0
+        If fangxiang Then jishu = 0
         Timer1.Start()
         fangxiang = False
     End Sub

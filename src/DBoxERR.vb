@@ -64,14 +64,21 @@ Public Class DBoxERR
 
             ' The heading starts at (50,27), 5px right of the 25px icon.
             MainPointf.Offset(30, 7)
-            .DrawString(bsname, New Font("微软雅黑", 10, FontStyle.Bold), MainColorBrush, MainPointf)
+            Using headFont As New Font("微软雅黑", 10, FontStyle.Bold)
+                .DrawString(bsname, headFont, MainColorBrush, MainPointf)
+            End Using
 
             ' The message is drawn at (50,77) in the same grey as the heading, unlike DBoxGO's red
             ' message.
             MainPointf.Offset(0, 50)
-            .DrawString(bstxt, New Font("微软雅黑", 10), MainTipColorBrush, MainPointf)
+            Using txtFont As New Font("微软雅黑", 10)
+                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPointf)
+            End Using
 
         End With
+        MainColorBrush.Dispose()
+        MainTipColorBrush.Dispose()
+        BorderColor.Dispose()
     End Sub
 
     Private Sub 错误通知信息_Load(sender As Object, e As EventArgs) Handles Me.Load

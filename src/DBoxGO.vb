@@ -57,13 +57,20 @@ Public Class DBoxGO
             ' Text starts right of the 25px icon: (20,20) becomes (50,27), leaving a 5px gap after
             ' the icon's right edge at 45.
             MainPointf.Offset(30, 7)
-            .DrawString(bsname, New Font("微软雅黑", 10, FontStyle.Bold), MainColorBrush, MainPointf)
+            Using headFont As New Font("微软雅黑", 10, FontStyle.Bold)
+                .DrawString(bsname, headFont, MainColorBrush, MainPointf)
+            End Using
 
             ' The message sits 50px below the heading, at (50,77), above the buttons at y 131.
             MainPointf.Offset(0, 50)
-            .DrawString(bstxt, New Font("微软雅黑", 10), MainTipColorBrush, MainPointf)
+            Using txtFont As New Font("微软雅黑", 10)
+                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPointf)
+            End Using
 
         End With
+        MainColorBrush.Dispose()
+        MainTipColorBrush.Dispose()
+        BorderColor.Dispose()
     End Sub
 
     Private Sub BsButton2_Click(sender As Object, e As EventArgs) Handles BsButton2.Click

@@ -9,6 +9,12 @@ Public Class LoadingMsgBox
         LoadingCircle1.Active = True
     End Sub
 
+    Private Sub LoadingMsgBox_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        ' A box closed other than through Clear lets go of its owner too.
+        RemoveHandler Owner.LocationChanged, AddressOf FLocationChanged
+        RemoveHandler Owner.Resize, AddressOf FLocationChanged
+    End Sub
+
     Private Sub FLocationChanged(sender As Object, e As EventArgs)
         Try
             Me.Location = New Point(CInt(Owner.Location.X + ((Owner.Width - Me.Width) / 2)), CInt(Owner.Location.Y + ((Owner.Height - Me.Height) / 2)))

@@ -31,6 +31,13 @@ Public Class ControlTests
                 End Using
             End Using
         End Using
+        ' A corner radius of 8 and a border of 1 differ from the panel's defaults, so the designer
+        ' must write them.
+        Using q As New BSPanel() With {.CornerRadius = 8, .BorderWidth = 1}
+            Dim props As ComponentModel.PropertyDescriptorCollection = ComponentModel.TypeDescriptor.GetProperties(q)
+            Assert.True(props("CornerRadius").ShouldSerializeValue(q))
+            Assert.True(props("BorderWidth").ShouldSerializeValue(q))
+        End Using
     End Sub
 
     Private Sub Press(b As BSButtonIcoAndTxtAndIco)
@@ -84,6 +91,18 @@ Public Class ControlTests
             Raise(b, "OnMouseLeave", EventArgs.Empty)
             Pump(400)
             Assert.Equal(20.0F, CSng(sideWidth.GetValue(b)))
+            ' A second leave while the spots fade keeps the count of those already gone, so the
+            ' spot timer still stops.
+            Dim jishu As Reflection.FieldInfo = GetType(BSRoundButton).GetField("jishu", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Raise(b, "OnMouseEnter", EventArgs.Empty)
+            Raise(b, "OnMouseLeave", EventArgs.Empty)
+            For i As Integer = 1 To 100
+                Pump(10)
+                If CInt(jishu.GetValue(b)) > 0 Then Exit For
+            Next
+            Raise(b, "OnMouseLeave", EventArgs.Empty)
+            Pump(600)
+            Assert.False(DirectCast(GetType(BSRoundButton).GetProperty("Timer2", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(b), Timer).Enabled)
         End Using
     End Sub
 End Class

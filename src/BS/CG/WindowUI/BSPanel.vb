@@ -134,6 +134,12 @@ Public Class BSPanel
       MyBase.OnControlAdded(e)
     End Sub
 
+    Protected Overrides Sub OnControlRemoved(ByVal e As System.Windows.Forms.ControlEventArgs)
+      ' A child taken out of the panel no longer raises the panel's MouseLeave.
+      RemoveHandler e.Control.MouseLeave, New EventHandler(AddressOf SubControlLeave)
+      MyBase.OnControlRemoved(e)
+    End Sub
+
     Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
       ' Windows raises MouseLeave on the panel when the pointer moves onto a child control. The
       ' base event is passed on only once the pointer is outside the panel's screen rectangle.
@@ -151,7 +157,7 @@ Public Class BSPanel
     End If
   End Sub
 
-    <Description("圆角值"), Category("DALNONIX"), DefaultValue(8)> _
+    <Description("圆角值"), Category("DALNONIX"), DefaultValue(1)> _
     Public Property CornerRadius() As Integer
         Get
             Return _CornerRadius
@@ -190,7 +196,7 @@ Public Class BSPanel
     End Property
 
 
-    <Description("边框宽度，若为0则无边框"), Category("DALNONIX"), DefaultValue(1)> _
+    <Description("边框宽度，若为0则无边框"), Category("DALNONIX"), DefaultValue(0)> _
     Public Property BorderWidth() As Integer
         Get
             Return _BorderWidth
@@ -383,6 +389,7 @@ Public Class BSPanel
         End Get
         Set(ByVal value As Boolean)
             _dottedline = value
+            Invalidate()
         End Set
     End Property
 
@@ -416,6 +423,7 @@ Public Class BSPanel
       ' The divider is drawn after the background fill but before the border. Where they cross,
       ' the border covers it. It spans the full width at y = BSTopLineHeight.
       g.DrawLine(p, New Point(0, Me.BSTopLineHeight), New Point(Me.Width, Me.BSTopLineHeight))
+      p.Dispose()
     End If
 
 
@@ -460,6 +468,8 @@ Public Class BSPanel
     sf.LineAlignment = StringAlignment.Center  '文字行对齐方式
 		Dim bsb As New SolidBrush(BSTextColor)
     g.DrawString(BSText, BSTextFont, bsb, rTxt, sf)
+    bsb.Dispose()
+    sf.Dispose()
 
 
     ' The single edge lines are drawn last, on top of the border. They are always 1 pixel wide and
@@ -471,6 +481,7 @@ Public Class BSPanel
       Dim pen1 As New Pen(Me.BSSegmentingLineColor, 1)
 
       e.Graphics.DrawLine(pen1, p1, p2)
+      pen1.Dispose()
 
     End If
 
@@ -483,6 +494,7 @@ Public Class BSPanel
       Dim pen1 As New Pen(Me.BSSegmentingLineColor, 1)
 
       e.Graphics.DrawLine(pen1, p1, p2)
+      pen1.Dispose()
     End If
 
 
@@ -495,6 +507,7 @@ Public Class BSPanel
       Dim pen1 As New Pen(Me.BSSegmentingLineColor, 1)
 
       e.Graphics.DrawLine(pen1, p1, p2)
+      pen1.Dispose()
     End If
 
 
@@ -507,6 +520,7 @@ Public Class BSPanel
       Dim pen1 As New Pen(Me.BSSegmentingLineColor, 1)
 
       e.Graphics.DrawLine(pen1, p1, p2)
+      pen1.Dispose()
     End If
 
     ' Paint handlers run last, after the panel has drawn itself, so what they draw stays on top.
