@@ -146,8 +146,15 @@ Public Class 显示图片
                 Dim bmpTemp As New Bitmap(myimg)
                 ' The file is written in the source image's own format, whatever extension or
                 ' filter was chosen. The copy is what gets saved, not myimg.
-                bmpTemp.Save(filepath, myimg.RawFormat)
-                bmpTemp.Dispose()
+                Try
+                    bmpTemp.Save(filepath, myimg.RawFormat)
+                Catch
+                    Dim d As New DBoxERR("错误", "图片保存失败！")
+                    d.ShowDialog()
+                    Exit Sub
+                Finally
+                    bmpTemp.Dispose()
+                End Try
                 Dim b As New DBoxOK("信息", "图片成功保存！")
                 b.ShowDialog()
                 Exit Sub
@@ -167,6 +174,8 @@ Public Class 显示图片
                 PrintDocument1.Print()
             Catch
                 PrintDocument1.PrintController.OnEndPrint(PrintDocument1, New System.Drawing.Printing.PrintEventArgs())
+                Dim d As New DBoxERR("错误", "打印失败！")
+                d.ShowDialog()
             End Try
         End If
     End Sub
