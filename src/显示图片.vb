@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class 显示图片
     Inherits DalnoNix.DALNONIXWin.SkinMain
 
@@ -142,7 +140,6 @@ Public Class 显示图片
         If Not (myimg Is Nothing) Then
             If SaveFileDialog.ShowDialog() = DialogResult.OK Then
                 Dim filepath As String = SaveFileDialog.FileName
-                Dim ms As New MemoryStream
                 Dim bmpTemp As New Bitmap(myimg)
                 ' The file is written in the source image's own format, whatever extension or
                 ' filter was chosen. The copy is what gets saved, not myimg.
