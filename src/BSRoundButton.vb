@@ -225,8 +225,7 @@ Public Class BSRoundButton
     Private _speed As Single = 8
 
     ''' <summary>
-    ''' The upper bound is 6, so there are seven spots. The counts of 7 in Timer2_Tick depend on
-    ''' this length.
+    ''' The upper bound is 6, so there are seven spots. Timer2_Tick counts up to this length.
     ''' </summary>
     Dim mySpotList(6) As SpotList
 #End Region
@@ -320,8 +319,8 @@ Public Class BSRoundButton
         Dim pgb As PathGradientBrush = New PathGradientBrush(path)
         ' The centre is forced opaque and the edge is forced to alpha 0, so the ring fades to
         ' transparent whatever alpha BSBackSmoothColor has.
-        pgb.CenterColor = Color.FromArgb(255, CType(Me.BSBackSmoothColor.R, Integer), CType(Me.BSBackSmoothColor.G, Integer), CType(Me.BSBackSmoothColor.B, Integer))
-        iColorBlend = New Color() {Color.FromArgb(0, CType(Me.BSBackSmoothColor.R, Integer), CType(Me.BSBackSmoothColor.G, Integer), CType(Me.BSBackSmoothColor.B, Integer))}
+        pgb.CenterColor = Color.FromArgb(255, Me.BSBackSmoothColor.R, Me.BSBackSmoothColor.G, Me.BSBackSmoothColor.B)
+        iColorBlend = New Color() {Color.FromArgb(0, Me.BSBackSmoothColor.R, Me.BSBackSmoothColor.G, Me.BSBackSmoothColor.B)}
         pgb.SurroundColors = iColorBlend
 
 
@@ -332,7 +331,7 @@ Public Class BSRoundButton
             ' The dots are drawn after the outer gradient and before the inner circle, so the
             ' inner circle covers any dot passing over the middle.
             GDIHelper.FillEllipse(g, New RectangleF(mySpotList(moveint).weizhi, mySpotList(moveint).msize), _
-                                                          Color.FromArgb(mySpotList(moveint).mtouming, CType(Me.BSBackSmoothColor.R, Integer), CType(Me.BSBackSmoothColor.G, Integer), CType(Me.BSBackSmoothColor.B, Integer)))
+                                                          Color.FromArgb(mySpotList(moveint).mtouming, Me.BSBackSmoothColor.R, Me.BSBackSmoothColor.G, Me.BSBackSmoothColor.B))
         Next
 
         '画内圆
@@ -356,23 +355,23 @@ Public Class BSRoundButton
                     ' BSPosition is recomputed on every paint while an image is set, so any value
                     ' assigned from outside is overwritten. It centres BSSize inside the inner
                     ' circle. At 180x180 with BSSize 40x40 it gives x 32+38=70 and y 20+38=58.
-                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Width - BSSize.Width) / 2), SideWidth + CInt((New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Height - BSSize.Height) / 2))
+                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (CInt(Me.Height - OffSideWidth * 2) - BSSize.Width) / 2), SideWidth + CInt((CInt(Me.Height - OffSideWidth * 2) - BSSize.Height) / 2))
 
                     GDIHelper.DrawImage(g, New Rectangle(New Point(CInt(BSPosition.X), CInt(BSPosition.Y)), Me.BSImage.Size), Me.BSImage, Me.BSSize)
                 Case ImageLayout.Tile
-                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Width - BSSize.Width) / 2), SideWidth + CInt((New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Height - BSSize.Height) / 2))
+                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (CInt(Me.Height - OffSideWidth * 2) - BSSize.Width) / 2), SideWidth + CInt((CInt(Me.Height - OffSideWidth * 2) - BSSize.Height) / 2))
                     GDIHelper.DrawImage(g, New Rectangle(New Point(CInt(BSPosition.X), CInt(BSPosition.Y)), Me.BSImage.Size), Me.BSImage, BSSize)
                 Case ImageLayout.Center
                     ' Center, Stretch and Zoom centre by the image's own size rather than BSSize.
-                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Width - BSImage.Size.Width) / 2), SideWidth + CInt((New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Height - BSImage.Size.Height) / 2))
+                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Width) / 2), SideWidth + CInt((CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Height) / 2))
 
                     GDIHelper.DrawImage(g, New Rectangle(New Point(CInt(BSPosition.X), CInt(BSPosition.Y)), Me.BSImage.Size), Me.BSImage, Me.BSImage.Size)
                 Case ImageLayout.Stretch
-                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Width - BSImage.Size.Width) / 2), SideWidth + CInt((New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Height - BSImage.Size.Height) / 2))
+                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Width) / 2), SideWidth + CInt((CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Height) / 2))
 
                     GDIHelper.DrawImage(g, New Rectangle(New Point(CInt(BSPosition.X), CInt(BSPosition.Y)), Me.BSImage.Size), Me.BSImage, Me.BSImage.Size)
                 Case ImageLayout.Zoom
-                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Width - BSImage.Size.Width) / 2), SideWidth + CInt((New System.Drawing.Size(CInt(Me.Height - OffSideWidth * 2), CInt(Me.Height - OffSideWidth * 2)).Height - BSImage.Size.Height) / 2))
+                    BSPosition = New PointF(CSng((Me.Width - (Me.Height - OffSideWidth * 2)) / 2 + (CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Width) / 2), SideWidth + CInt((CInt(Me.Height - OffSideWidth * 2) - BSImage.Size.Height) / 2))
 
                     GDIHelper.DrawImage(g, New Rectangle(New Point(CInt(BSPosition.X), CInt(BSPosition.Y)), Me.BSImage.Size), Me.BSImage)
             End Select
@@ -470,51 +469,42 @@ Public Class BSRoundButton
     ''' about 7.73 and 2.07 pixels.
     ''' </summary>
     Private Sub intload()
-        Dim r As New Random()
-        Dim i As Double = 0
-        i = CType(r.Next(0, 360), Double)
         mySpotList(0).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(0).msize = New Size(18, 18)
         mySpotList(0).mtouming = 80
         mySpotList(0).x = CType(BSSpeed * Math.Cos(Math.PI * 15 / 180), Single)
         mySpotList(0).y = CType(BSSpeed * Math.Sin(Math.PI * 15 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(1).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(1).msize = New Size(13, 13)
         mySpotList(1).mtouming = 180
         mySpotList(1).x = CType(BSSpeed * Math.Cos(Math.PI * 145 / 180), Single)
         mySpotList(1).y = CType(BSSpeed * Math.Sin(Math.PI * 145 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(2).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(2).msize = New Size(8, 8)
         mySpotList(2).mtouming = 160
         mySpotList(2).x = CType(BSSpeed * Math.Cos(Math.PI * 160 / 180), Single)
         mySpotList(2).y = CType(BSSpeed * Math.Sin(Math.PI * 160 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(3).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(3).msize = New Size(15, 15)
         mySpotList(3).mtouming = 50
         mySpotList(3).x = CType(BSSpeed * Math.Cos(Math.PI * 240 / 180), Single)
         mySpotList(3).y = CType(BSSpeed * Math.Sin(Math.PI * 240 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(4).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(4).msize = New Size(6, 6)
         mySpotList(4).mtouming = 180
         mySpotList(4).x = CType(BSSpeed * Math.Cos(Math.PI * 285 / 180), Single)
         mySpotList(4).y = CType(BSSpeed * Math.Sin(Math.PI * 285 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(5).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(5).msize = New Size(11, 11)
         mySpotList(5).mtouming = 150
         mySpotList(5).x = CType(BSSpeed * Math.Cos(Math.PI * 300 / 180), Single)
         mySpotList(5).y = CType(BSSpeed * Math.Sin(Math.PI * 300 / 180), Single)
 
-        i = CType(r.Next(0, 360), Double)
         mySpotList(6).weizhi = New PointF(CSng(Me.Width / 2), CSng(Me.Height / 2))
         mySpotList(6).msize = New Size(9, 9)
         mySpotList(6).mtouming = 100
@@ -555,9 +545,9 @@ Public Class BSRoundButton
 
             Next
             ' In the moving phase jishu counts bounces across all seven spots, not one per spot.
-            ' After seven bounces the spots switch to fading. The same flag steers Timer1, so if
-            ' Timer1 is still running the ring starts easing back.
-            If jishu >= 7 Then
+            ' After as many bounces as there are spots they switch to fading. The same flag steers
+            ' Timer1, so if Timer1 is still running the ring starts easing back.
+            If jishu >= mySpotList.Length Then
                 fangxiang = False
                 jishu = 0
             End If
@@ -576,8 +566,8 @@ Public Class BSRoundButton
                 End If
             Next
 
-            ' Seven equals mySpotList.Length, so Timer2 stops only once every spot has faded out.
-            If jishu >= 7 Then
+            ' Timer2 stops only once every spot has faded out.
+            If jishu >= mySpotList.Length Then
                 Timer2.Stop()
             End If
         End If
