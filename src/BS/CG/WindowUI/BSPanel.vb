@@ -77,7 +77,7 @@ Public Class BSPanel
     ''' <summary>
     ''' 偏移量
     ''' </summary>
-    Private _Offset As Point = CType(New Size(15, 15), Point)
+    Private _Offset As Point = New Point(15, 15)
 
 
     ''' <summary>
@@ -403,8 +403,6 @@ Public Class BSPanel
 
   Protected Overrides Sub OnPaint(e As PaintEventArgs)
 
-    '获取边框宽度
-    Dim _bw As Integer = If(Me.BorderWidth > 0, Me.BorderWidth, 0)
 		Dim g As Graphics = e.Graphics
 
 		GDIHelper.InitializeGraphics(g)
@@ -433,15 +431,15 @@ Public Class BSPanel
 			r.X += _BorderWidth - 1
 			r.Y += _BorderWidth - 1
 
-			r.Width -= _BorderWidth - 0
-			r.Height -= _BorderWidth - 0
+			r.Width -= _BorderWidth
+			r.Height -= _BorderWidth
 
       ' DottedLine switches to the dashed border drawing, using the same inset rectangle.
       If Me.DottedLine Then
 
-        GDIHelper.DrawPathBorderXuXian(g, New RoundRectangle(r, New CornerRadius(_CornerRadius)), _BorderColor, CInt(BorderWidth))
+        GDIHelper.DrawPathBorderXuXian(g, New RoundRectangle(r, New CornerRadius(_CornerRadius)), _BorderColor, BorderWidth)
       Else
-        GDIHelper.DrawPathBorder(g, New RoundRectangle(r, New CornerRadius(_CornerRadius)), _BorderColor, CInt(BorderWidth))
+        GDIHelper.DrawPathBorder(g, New RoundRectangle(r, New CornerRadius(_CornerRadius)), _BorderColor, BorderWidth)
       End If
 
 		End If
