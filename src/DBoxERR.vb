@@ -38,10 +38,9 @@ Public Class DBoxERR
     End Property
 
     Private Sub 错误通知信息_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-        Dim MainColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(100), CInt(100), CInt(100)))
-        Dim MainTipColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(100), CInt(100), CInt(100)))
-        Dim MainPointf As Point = New Point(20, 20)
-        Dim BorderColor As Pen = New Pen(Color.FromArgb(CInt(232), CInt(232), CInt(232)), 1)
+        Dim MainColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(100, 100, 100))
+        Dim MainTipColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(100, 100, 100))
+        Dim MainPoint As Point = New Point(20, 20)
         With e.Graphics
 
             ' 高质量
@@ -60,25 +59,24 @@ Public Class DBoxERR
             ' 文字的渲染质量
             .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
-            .DrawImage(BSIcon, New Rectangle(MainPointf.X, MainPointf.Y, 25, 25))
+            .DrawImage(BSIcon, New Rectangle(MainPoint.X, MainPoint.Y, 25, 25))
 
             ' The heading starts at (50,27), 5px right of the 25px icon.
-            MainPointf.Offset(30, 7)
+            MainPoint.Offset(30, 7)
             Using headFont As New Font("微软雅黑", 10, FontStyle.Bold)
-                .DrawString(bsname, headFont, MainColorBrush, MainPointf)
+                .DrawString(bsname, headFont, MainColorBrush, MainPoint)
             End Using
 
             ' The message is drawn at (50,77) in the same grey as the heading, unlike DBoxGO's red
             ' message.
-            MainPointf.Offset(0, 50)
+            MainPoint.Offset(0, 50)
             Using txtFont As New Font("微软雅黑", 10)
-                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPointf)
+                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPoint)
             End Using
 
         End With
         MainColorBrush.Dispose()
         MainTipColorBrush.Dispose()
-        BorderColor.Dispose()
     End Sub
 
     Private Sub 错误通知信息_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -30,10 +30,9 @@ Public Class DBoxGO
     End Sub
 
     Private Sub 确认继续通知_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-        Dim MainColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(100), CInt(100), CInt(100)))
-        Dim MainTipColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(CInt(240), CInt(65), CInt(52)))
-        Dim MainPointf As Point = New Point(20, 20)
-        Dim BorderColor As Pen = New Pen(Color.FromArgb(CInt(232), CInt(232), CInt(232)), 1)
+        Dim MainColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(100, 100, 100))
+        Dim MainTipColorBrush As SolidBrush = New SolidBrush(Color.FromArgb(240, 65, 52))
+        Dim MainPoint As Point = New Point(20, 20)
         With e.Graphics
 
             ' 高质量
@@ -52,25 +51,24 @@ Public Class DBoxGO
             ' 文字的渲染质量
             .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
-            .DrawImage(My.Resources.Resources.DialogBoxJiXu, New Rectangle(MainPointf.X, MainPointf.Y, 25, 25))
+            .DrawImage(My.Resources.Resources.DialogBoxJiXu, New Rectangle(MainPoint.X, MainPoint.Y, 25, 25))
 
             ' Text starts right of the 25px icon: (20,20) becomes (50,27), leaving a 5px gap after
             ' the icon's right edge at 45.
-            MainPointf.Offset(30, 7)
+            MainPoint.Offset(30, 7)
             Using headFont As New Font("微软雅黑", 10, FontStyle.Bold)
-                .DrawString(bsname, headFont, MainColorBrush, MainPointf)
+                .DrawString(bsname, headFont, MainColorBrush, MainPoint)
             End Using
 
             ' The message sits 50px below the heading, at (50,77), above the buttons at y 131.
-            MainPointf.Offset(0, 50)
+            MainPoint.Offset(0, 50)
             Using txtFont As New Font("微软雅黑", 10)
-                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPointf)
+                .DrawString(bstxt, txtFont, MainTipColorBrush, MainPoint)
             End Using
 
         End With
         MainColorBrush.Dispose()
         MainTipColorBrush.Dispose()
-        BorderColor.Dispose()
     End Sub
 
     Private Sub BsButton2_Click(sender As Object, e As EventArgs) Handles BsButton2.Click
