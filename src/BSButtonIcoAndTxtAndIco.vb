@@ -50,8 +50,8 @@ Public Class BSButtonIcoAndTxtAndIco
     Private _BSFrameLeft As Boolean = False
     Private _BSFrameRight As Boolean = False
 
-    Private _Offset As Point = New Size(0, 0)
-    Private _OffsetRight As Point = New Size(0, 0)
+    Private _Offset As Point = New Point(0, 0)
+    Private _OffsetRight As Point = New Point(0, 0)
     ''' <summary>
     ''' Set while hovered or selected. It picks the background color and the text color in Paint.
     ''' </summary>
@@ -431,9 +431,9 @@ Public Class BSButtonIcoAndTxtAndIco
                     Try
                         If TypeOf ctrl Is BSButtonIcoAndTxtAndIco Then
                             If ctrl.Equals(Me) = False Then
-                                Dim xxx As BSButtonIcoAndTxtAndIco = CType(ctrl, BSButtonIcoAndTxtAndIco)
-                                xxx.IsJiaoDian = False
-                                xxx.MouseDownClick = False
+                                Dim otherButton As BSButtonIcoAndTxtAndIco = CType(ctrl, BSButtonIcoAndTxtAndIco)
+                                otherButton.IsJiaoDian = False
+                                otherButton.MouseDownClick = False
                             Else
 
                             End If
@@ -465,9 +465,9 @@ Public Class BSButtonIcoAndTxtAndIco
                 Try
                     If TypeOf ctrl Is BSButtonIcoAndTxtAndIco Then
                         If ctrl.Equals(Me) = False Then
-                            Dim xxx As BSButtonIcoAndTxtAndIco = CType(ctrl, BSButtonIcoAndTxtAndIco)
-                            xxx.IsJiaoDian = False
-                            xxx.MouseDownClick = False
+                            Dim otherButton As BSButtonIcoAndTxtAndIco = CType(ctrl, BSButtonIcoAndTxtAndIco)
+                            otherButton.IsJiaoDian = False
+                            otherButton.MouseDownClick = False
                         Else
 
                         End If
