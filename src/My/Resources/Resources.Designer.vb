@@ -24,7 +24,7 @@ Namespace My.Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(0), GetType(Resources).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(ResourceNames.Lookup(0), GetType(Resources).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -50,7 +50,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _259_close_12rollover1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(32), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(32), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -60,7 +60,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _259_close_12rollover2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(80), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(80), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -70,7 +70,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _260_collapse_12rollover1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(128), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(128), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -80,7 +80,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _260_collapse_12rollover2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(182), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(182), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -90,7 +90,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _261_expand_12rollover1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(236), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(236), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -100,7 +100,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property _261_expand_12rollover2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(286), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(286), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -110,7 +110,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_cb_botton() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(336), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(336), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -120,7 +120,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_error() As System.IO.UnmanagedMemoryStream
             Get
-                Return ResourceManager.GetStream(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(368), resourceCulture)
+                Return ResourceManager.GetStream(ResourceNames.Lookup(368), resourceCulture)
             End Get
         End Property
 
@@ -129,7 +129,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_gou() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(392), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(392), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -139,7 +139,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_skin() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(412), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(412), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -149,7 +149,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_ss_botton() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(434), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(434), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -159,7 +159,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_ss_top() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(466), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(466), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -169,7 +169,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_text() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(492), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(492), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -179,7 +179,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_text_1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(514), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(514), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -189,7 +189,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property dalnonix_true() As System.IO.UnmanagedMemoryStream
             Get
-                Return ResourceManager.GetStream(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(540), resourceCulture)
+                Return ResourceManager.GetStream(ResourceNames.Lookup(540), resourceCulture)
             End Get
         End Property
 
@@ -198,7 +198,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_left1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(562), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(562), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -208,7 +208,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_left2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(594), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(594), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -218,7 +218,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_right1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(626), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(626), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -228,7 +228,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_right2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(660), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(660), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -238,7 +238,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_right3() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(694), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(694), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -248,7 +248,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property cg_timer_rili() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(728), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(728), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -258,7 +258,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property daima0132() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(758), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(758), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -268,7 +268,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property daima32() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(780), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(780), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -278,7 +278,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property DialogBoxErr() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(798), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(798), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -288,7 +288,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property DialogBoxJiXu() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(826), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(826), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -298,7 +298,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property DialogBoxOK() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(856), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(856), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -308,7 +308,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property DialogBoxTiShi() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(882), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(882), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -318,7 +318,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property expand_alt_fill() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(914), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(914), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -328,7 +328,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property print() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(948), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(948), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -338,7 +338,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property search_minus() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(962), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(962), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -348,7 +348,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property search_plus() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(990), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(990), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -358,7 +358,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property u1715() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(1016), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(1016), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -368,7 +368,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property undo1() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(1030), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(1030), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -378,7 +378,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property undo2() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(1044), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(1044), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -388,7 +388,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property yufagaoliang() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(1058), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(1058), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
@@ -398,7 +398,7 @@ Namespace My.Resources
         '''</summary>
         Friend ReadOnly Property 保存() As System.Drawing.Bitmap
             Get
-                Dim obj As System.Object = ResourceManager.GetObject(fSxStKlmqHyEdGRUYu.m4bpguG5abU260W8Ln.iAGT7PZUW(1086), resourceCulture)
+                Dim obj As System.Object = ResourceManager.GetObject(ResourceNames.Lookup(1086), resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
