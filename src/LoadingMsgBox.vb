@@ -10,7 +10,7 @@ Public Class LoadingMsgBox
     End Sub
 
     Private Sub LoadingMsgBox_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        ' A box closed other than through Clear lets go of its owner too.
+        ' However the box is closed, the owner no longer moves it.
         RemoveHandler Owner.LocationChanged, AddressOf FLocationChanged
         RemoveHandler Owner.Resize, AddressOf FLocationChanged
     End Sub
@@ -42,9 +42,7 @@ Public Class LoadingMsgBox
 
     Public Sub Clear()
         LoadingCircle1.Active = False
-        ' Handlers added in Load are removed here so the owner no longer moves this closed box.
-        RemoveHandler Owner.LocationChanged, AddressOf FLocationChanged
-        RemoveHandler Owner.Resize, AddressOf FLocationChanged
+        ' Closing runs FormClosed, which removes the handlers added in Load.
         Me.Close()
     End Sub
 End Class
